@@ -829,12 +829,12 @@ Partial Friend Class Bars
             Button1.Text = "Change to FrontBar"
             frontorrear = 1
             Label15.Text = "RearBar"
-            Picture1.Image = Image.FromFile(path & "\rearbar.bmp")
+            Picture1.Image = Image.FromFile(path & "rearbar.bmp")
         Else
             Button1.Text = "Change to RearBar"
             frontorrear = 0
             Label15.Text = "FrontBar"
-            Picture1.Image = Image.FromFile(path & "\frontbar.bmp")
+            Picture1.Image = Image.FromFile(path & "frontbar.bmp")
         End If
     End Sub
 End Class

@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Runtime.InteropServices
 Imports AxMSChart20Lib
 Imports BarsProject
 
@@ -7,6 +8,10 @@ Imports BarsProject
 Public Class BarsTests
     ' The Original series that Bars_Load shows at start, as x, y pairs for the points H to T.
     Private Shared ReadOnly Sample() As Double = {0, 0, 5, 0, 5.56, 0.83, 1.58, 1.23, 0, 0, 1.58, 1.23, -1.41, 1.53, -2.19, 0.9}
+
+    <DllImport("__Internal")>
+    Private Shared Function mono_runtime_set_main_args(ByVal argc As Integer, ByVal argv() As String) As Integer
+    End Function
 
     <Fact>
     Public Sub StartShowsTheSampleShapeAndAnEmptyTorqueChart()
@@ -53,6 +58,36 @@ Public Class BarsTests
     End Sub
 
     <Fact>
+    Public Sub ModeButtonSwitchesModeAndDiagram()
+        Using form As New Bars()
+            form.Show()
+            ClickModeButton(form)
+            Assert.Equal("RearBar", form.Label15.Text)
+            Assert.Equal("Change to FrontBar", form.Button1.Text)
+            Assert.Equal(New Size(16, 32), form.Picture1.Image.Size)
+            ClickModeButton(form)
+            Assert.Equal("FrontBar", form.Label15.Text)
+            Assert.Equal("Change to RearBar", form.Button1.Text)
+            Assert.Equal(New Size(32, 16), form.Picture1.Image.Size)
+        End Using
+    End Sub
+
+    ' In rear-bar mode a positive Height raises the H pivot and a negative one the G pivot.
+    <Fact>
+    Public Sub CalculateInRearBarModeRunsTheRearBranch()
+        Using form As New Bars()
+            form.Show()
+            ClickModeButton(form)
+            For Each c In {(".5", {0, 0.5, 5, 0}), ("0", New Double() {0, 0, 5, 0}), ("-.5", {0, 0, 5, 0.5})}
+                form.inHeightVar.Text = c.Item1
+                ClickThroughBoxes(form.Calculate)
+                AssertResult(form)
+                AssertNear(c.Item2, Points(form.Chart1, 0))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DefInstanceGivesTheLiveDefaultForm()
         Bars.DefInstance = Nothing
         Using first As New Bars(), second As New Bars()
@@ -70,7 +105,7 @@ Public Class BarsTests
 
     ' Checks what Calculate shows: angle A as typed, the final angle of bar H in whole degrees, the
     ' Original, Final and Trajectory series ending on the same tip, and the Height series following
-    ' the tip's height, with a Torque that is positive where the height rises.
+    ' the tip's height, with a Torque that is positive where the height rises, in either mode.
     Private Shared Sub AssertResult(ByVal form As Bars)
         Dim motion(,) As Object = Data(form.Chart1)
         Dim sweep(,) As Object = Data(form.Chart2)
@@ -120,4 +155,17 @@ Public Class BarsTests
         End Using
         Return texts
     End Function
+
+    ' Button1_Click finds the diagrams beside the executable named FourBar.exe, as when a user runs
+    ' "mono FourBar.exe". The test host is another executable, so for the click Mono's first
+    ' command-line argument is FourBar.exe in the build output.
+    Private Shared Sub ClickModeButton(ByVal form As Bars)
+        Dim args() As String = Environment.GetCommandLineArgs()
+        mono_runtime_set_main_args(1, {IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FourBar.exe")})
+        Try
+            form.Button1.PerformClick()
+        Finally
+            mono_runtime_set_main_args(args.Length, args)
+        End Try
+    End Sub
 End Class
