@@ -120,8 +120,9 @@ Namespace AxMSChart20Lib
         Private Shared Function Range(ByVal values As IEnumerable(Of Double)) As Double()
             Dim finite As Double() = values.Where(Function(v) Not Double.IsNaN(v)).ToArray()
             If finite.Length = 0 Then Return {0, 1}
-            Dim span As Double = finite.Max() - finite.Min()
-            Return {finite.Min(), If(span > 0, span, 1)}
+            Dim low As Double = finite.Min()
+            Dim span As Double = finite.Max() - low
+            Return {low, If(span > 0, span, 1)}
         End Function
 
         Private Shared Function Place(ByVal area As RectangleF, ByVal xRange() As Double, ByVal yRange() As Double, ByVal x As Double, ByVal y As Double) As PointF
