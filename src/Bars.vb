@@ -360,9 +360,9 @@ Partial Friend Class Bars
                         tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f)
                         tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f)
                     End If
-                    'As long as the bar keeps rising, the highest point, its angle, and the torque are recorded.
+                    'From the first step on, and as long as the bar keeps rising, the highest point, its angle, and the torque are recorded.
                     If j < 1 Then
-                        If tAxis(i, 1) > tAxis(i - 1, 1) Then
+                        If i = 1 OrElse tAxis(i, 1) > tAxis(i - 1, 1) Then
                             MaxHeight = tAxis(i, 1)
                             FinalAngle = StartAngle
                             MaxVal = i
@@ -612,7 +612,7 @@ Partial Friend Class Bars
                         tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f + PI / 2)
                     End If
                     If j < 1 Then
-                        If tAxis(i, 1) > tAxis(i - 1, 1) Then
+                        If i = 1 OrElse tAxis(i, 1) > tAxis(i - 1, 1) Then
                             MaxHeight = tAxis(i, 1)
                             FinalAngle = StartAngle
                             MaxVal = i
@@ -819,6 +819,7 @@ Partial Friend Class Bars
 	''' </summary>
 	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim path As String
+        Dim previous As Image = Picture1.Image
 
 
         path = Application.ExecutablePath
@@ -836,5 +837,6 @@ Partial Friend Class Bars
             Label15.Text = "FrontBar"
             Picture1.Image = Image.FromFile(path & "frontbar.bmp")
         End If
+        previous.Dispose()
     End Sub
 End Class

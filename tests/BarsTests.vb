@@ -38,6 +38,13 @@ Public Class BarsTests
                 AssertResult(form)
                 AssertNear(c.Item3, Points(form.Chart1, 0))
             Next
+            ' With K 2 the tip starts below the base line and rises from there.
+            form.inHeightVar.Text = ".5"
+            form.inJ.Text = "2"
+            form.inK.Text = "2"
+            ClickThroughBoxes(form.Calculate)
+            AssertResult(form)
+            Assert.True(CDbl(form.lblmax.Text) > 38)
         End Using
     End Sub
 
@@ -105,7 +112,8 @@ Public Class BarsTests
 
     ' Checks what Calculate shows: angle A as typed, the final angle of bar H in whole degrees, the
     ' Original, Final and Trajectory series ending on the same tip, and the Height series following
-    ' the tip's height, with a Torque that is positive where the height rises, in either mode.
+    ' the tip's height up to the Final position as its highest point, with a Torque that is positive
+    ' where the height rises, in either mode.
     Private Shared Sub AssertResult(ByVal form As Bars)
         Dim motion(,) As Object = Data(form.Chart1)
         Dim sweep(,) As Object = Data(form.Chart2)
@@ -119,6 +127,7 @@ Public Class BarsTests
         Assert.Equal({"Height", "Torque"}, {sweep(0, 0), sweep(0, 1)})
         For i As Integer = 1 To steps
             Assert.Equal(motion(i, 5), sweep(i, 0))
+            Assert.InRange(CDbl(sweep(i, 0)), Double.MinValue, final(15))
             If i > 1 Then Assert.False(CDbl(sweep(i, 1)) * (CDbl(sweep(i, 0)) - CDbl(sweep(i - 1, 0))) < 0)
         Next
     End Sub
