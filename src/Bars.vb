@@ -148,23 +148,21 @@ Partial Friend Class Bars
         StartAngle = inA.Text
         ' Keeps the degree value for the start label after StartAngle is converted.
         Dim OriginalStartAngle As Double = StartAngle
-        Dim barheight As Double
-        Dim Gangle, kneeangle, angle4, Heg, intervals, hkdens, BaseLength, hlength, lengthH, klength As Double
-        ' Mapping of inputs: lengthH is H, hkdens is E (the horizontal distance between pins),
-        ' hlength is F, klength is G, gwidth is J, aheight is K, astarty is angle L and barheight
-        ' is Weight.
+        Dim weight As Double
+        Dim Gangle, kneeangle, angle4, Heg, intervals, lengthE, BaseLength, lengthF, lengthH, lengthG As Double
+        ' E is the horizontal distance between the pins.
         lengthH = inH.Text
-        hkdens = inE.Text
-        hlength = inF.Text
-        klength = inG.Text
+        lengthE = inE.Text
+        lengthF = inF.Text
+        lengthG = inG.Text
         Dim heightvar As Double
         Dim i As Object
         Dim IterationProblem1 As Double
         Dim MaxVal As Short
-        Dim gwidth As Double = inJ.Text
-        Dim aheight As Double = inK.Text
-        Dim astarty As Double = inL.Text
-        barheight = inBot.Text
+        Dim lengthJ As Double = inJ.Text
+        Dim lengthK As Double = inK.Text
+        Dim angleL As Double = inL.Text
+        weight = inBot.Text
         Dim Angleeg As Double
         Dim MaxHeight As Object
         Dim hAxis(,), gAxis(,) As Double
@@ -181,10 +179,10 @@ Partial Friend Class Bars
         PI = 3.14159265
         ' Degrees to radians: 38 / 360 * 2 * PI, about 0.6632.
         StartAngle = StartAngle / 360 * 2 * PI
-        astarty = astarty / 360 * 2 * PI
+        angleL = angleL / 360 * 2 * PI
         ' Angle L is replaced by its supplement. 135 degrees becomes 2.356 rad, and PI minus that
         ' is 0.785 rad.
-        astarty = PI - astarty 'Angle from robot call to link
+        angleL = PI - angleL 'Angle from robot call to link
         PreviousAngle = StartAngle
         'this next set of redoms isn't needed once all the little kinks are worked out.
         ReDim b(inter, 1)
@@ -199,15 +197,15 @@ Partial Friend Class Bars
         heightvar = inHeightVar.Text
         If heightvar > 0 Then
             'special cases where length g is oriented to the sky allow it to move greater angles.
-            Angleeg = Atan(heightvar / hkdens) 'angle that eg needs to be in order to be a tangent to the circle of radius f
-            BaseLength = (hkdens ^ 2 + heightvar ^ 2) ^ 0.5 'Length eg when it is tangent to the circle of rdius f
+            Angleeg = Atan(heightvar / lengthE) 'angle that eg needs to be in order to be a tangent to the circle of radius f
+            BaseLength = (lengthE ^ 2 + heightvar ^ 2) ^ 0.5 'Length eg when it is tangent to the circle of rdius f
 
         Else
             'all other special cases keep length g horiztal (obviously, since the ends of g have to be able to reach the ground)
             Angleeg = 0
-            ' For negative heights BaseLength also stays hkdens, and Angleeg is recomputed inside
+            ' For negative heights BaseLength also stays lengthE, and Angleeg is recomputed inside
             ' each loop from -heightvar.
-            BaseLength = hkdens
+            BaseLength = lengthE
         End If
         Dim minheight As Double = 0
         Dim minat As Double = 0
@@ -235,20 +233,20 @@ Partial Friend Class Bars
                         ' The diagonal must fit between the bars joined at the far end. It must be
                         ' no longer than F+G (here 5) and no shorter than G-F (here 3), or the
                         ' Acos arguments below fall outside -1..1 and Math.Acos returns NaN.
-                        If hlength + klength < IterationProblem1 Then
+                        If lengthF + lengthG < IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If klength - hlength > IterationProblem1 Then
+                        If lengthG - lengthF > IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
                         ' In the triangle of diagonal, F and G, angle4 lies between the diagonal
                         ' and F and theta3 between the diagonal and G. Kneeangle lies between the
                         ' diagonal and the base line, opposite bar H.
-                        angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
+                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
                         kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                        theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -262,34 +260,34 @@ Partial Friend Class Bars
                         'this array contains the robot location data.
                         hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                         hAxis(i, 1) = 0
-                        gAxis(i, 0) = hkdens
+                        gAxis(i, 0) = lengthE
                         gAxis(i, 1) = heightvar
 
-                        eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                        eheight2(i, 1) = heightvar + hlength * Sin(Gangle)
+                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eheight2(i, 1) = heightvar + lengthF * Sin(Gangle)
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = Sin(StartAngle) * lengthH
-                        jAxis(i, 0) = kAxis(i, 0) - gwidth * Cos(f)
-                        jAxis(i, 1) = kAxis(i, 1) + gwidth * Sin(f)
+                        jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
+                        jAxis(i, 1) = kAxis(i, 1) + lengthJ * Sin(f)
                         'finds last point on the yz plane.
-                        tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f)
-                        tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f)
+                        tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f)
+                        tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f)
                     End If
 
                     If heightvar = 0 Then
                         'this section is the same, but the length eg stays horizontal, instead of tangent to the circle of radius f.
-                        IterationProblem1 = Sqrt(lengthH ^ 2 + hkdens ^ 2 - 2 * lengthH * hkdens * Cos(StartAngle))
-                        If hlength + klength < IterationProblem1 Then
+                        IterationProblem1 = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * lengthE * Cos(StartAngle))
+                        If lengthF + lengthG < IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If klength - hlength > IterationProblem1 Then
+                        If lengthG - lengthF > IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
-                        kneeangle = Acos((IterationProblem1 ^ 2 + hkdens ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * hkdens))
-                        theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
+                        kneeangle = Acos((IterationProblem1 ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * lengthE))
+                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -303,35 +301,35 @@ Partial Friend Class Bars
 
                         hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                         hAxis(i, 1) = 0
-                        gAxis(i, 0) = hkdens
+                        gAxis(i, 0) = lengthE
                         gAxis(i, 1) = heightvar
 
-                        eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                        eheight2(i, 1) = heightvar + hlength * Sin(Gangle)
+                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eheight2(i, 1) = heightvar + lengthF * Sin(Gangle)
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = Sin(StartAngle) * lengthH
-                        jAxis(i, 0) = kAxis(i, 0) - gwidth * Cos(f)
-                        jAxis(i, 1) = kAxis(i, 1) + gwidth * Sin(f)
-                        tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f)
-                        tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f)
+                        jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
+                        jAxis(i, 1) = kAxis(i, 1) + lengthJ * Sin(f)
+                        tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f)
+                        tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f)
                     End If
 
                     ' Negative height raises the H pivot instead. Its y becomes -heightvar, G's
                     ' pivot stays on y = 0, and K is lifted by the same amount.
                     If heightvar < 0 Then
-                        Angleeg = Atan(-heightvar / hkdens)
+                        Angleeg = Atan(-heightvar / lengthE)
                         IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
-                        If hlength + klength < IterationProblem1 Then
+                        If lengthF + lengthG < IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If klength - hlength > IterationProblem1 Then
+                        If lengthG - lengthF > IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
+                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
                         kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                        theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -346,19 +344,19 @@ Partial Friend Class Bars
                         'this array contains the robot location data.
                         hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                         hAxis(i, 1) = 0 - heightvar
-                        gAxis(i, 0) = hkdens
+                        gAxis(i, 0) = lengthE
                         gAxis(i, 1) = 0
 
-                        eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                        eheight2(i, 1) = heightvar + hlength * Sin(Gangle) - heightvar
+                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eheight2(i, 1) = heightvar + lengthF * Sin(Gangle) - heightvar
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = Sin(StartAngle) * lengthH - heightvar
-                        jAxis(i, 0) = kAxis(i, 0) - gwidth * Cos(f)
-                        jAxis(i, 1) = kAxis(i, 1) + gwidth * Sin(f)
+                        jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
+                        jAxis(i, 1) = kAxis(i, 1) + lengthJ * Sin(f)
 
                         'finds last point on the yz plane.
-                        tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f)
-                        tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f)
+                        tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f)
+                        tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f)
                     End If
                     'From the first step on, and as long as the bar keeps rising, the highest point, its angle, and the torque are recorded.
                     If j < 1 Then
@@ -370,7 +368,7 @@ Partial Friend Class Bars
                             ' Torque equals the height change per radian times the Weight box. For
                             ' example, a rise of 0.01 over a 0.003578 rad step with Weight 30
                             ' gives 0.01 * 30 / 0.003578, about 83.8.
-                            b(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * barheight / (StartAngle - PreviousAngle)
+                            b(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
                         Else
                             j = 1
                             minat = 1
@@ -389,15 +387,15 @@ Partial Friend Class Bars
             StartAngle = StartAngle / 360 * 2 * PI
             intervals = (StartAngle - FinalAngle) / inter
             lengthH = CDbl(inH.Text)
-            hkdens = CDbl(inE.Text)
-            hlength = CDbl(inF.Text)
-            klength = CDbl(inG.Text)
-            gwidth = CDbl(inJ.Text)
-            aheight = CDbl(inK.Text)
-            astarty = CDbl(inL.Text)
-            barheight = CDbl(inBot.Text)
-            astarty = astarty / 360 * 2 * PI
-            astarty = PI - astarty
+            lengthE = CDbl(inE.Text)
+            lengthF = CDbl(inF.Text)
+            lengthG = CDbl(inG.Text)
+            lengthJ = CDbl(inJ.Text)
+            lengthK = CDbl(inK.Text)
+            angleL = CDbl(inL.Text)
+            weight = CDbl(inBot.Text)
+            angleL = angleL / 360 * 2 * PI
+            angleL = PI - angleL
             ' From here on MaxVal is always inter, so the Final series and both chart column
             ' counts use the last sample of this pass.
             MaxVal = inter
@@ -405,9 +403,9 @@ Partial Friend Class Bars
                 If heightvar > 0 Then
                     'given angle knowns and triangle came up with other angles and lengths.
                     IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
-                    angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
+                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
                     kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                    theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4 - Angleeg
@@ -415,24 +413,24 @@ Partial Friend Class Bars
                     f = PI - StartAngle - ge - Angleeg
                     hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                     hAxis(i, 1) = 0
-                    gAxis(i, 0) = hkdens
+                    gAxis(i, 0) = lengthE
                     gAxis(i, 1) = heightvar
-                    eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                    eheight2(i, 1) = heightvar + hlength * Sin(Gangle)
+                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eheight2(i, 1) = heightvar + lengthF * Sin(Gangle)
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = Sin(StartAngle) * lengthH
-                    jAxis(i, 0) = kAxis(i, 0) - gwidth * Cos(f)
-                    jAxis(i, 1) = kAxis(i, 1) + gwidth * Sin(f)
-                    tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f)
-                    tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f)
+                    jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
+                    jAxis(i, 1) = kAxis(i, 1) + lengthJ * Sin(f)
+                    tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f)
+                    tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f)
                 End If
 
                 If heightvar = 0 Then
                     'given angle knowns and triangle came up with other angles and lengths.
-                    IterationProblem1 = Sqrt(lengthH ^ 2 + hkdens ^ 2 - 2 * lengthH * hkdens * Cos(StartAngle))
-                    angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
-                    kneeangle = Acos((IterationProblem1 ^ 2 + hkdens ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * hkdens))
-                    theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                    IterationProblem1 = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * lengthE * Cos(StartAngle))
+                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
+                    kneeangle = Acos((IterationProblem1 ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * lengthE))
+                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4
@@ -440,26 +438,26 @@ Partial Friend Class Bars
                     f = PI - StartAngle - ge
                     hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                     hAxis(i, 1) = 0
-                    gAxis(i, 0) = hkdens
+                    gAxis(i, 0) = lengthE
                     gAxis(i, 1) = heightvar
 
-                    eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                    eheight2(i, 1) = heightvar + hlength * Sin(Gangle)
+                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eheight2(i, 1) = heightvar + lengthF * Sin(Gangle)
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = Sin(StartAngle) * lengthH
-                    jAxis(i, 0) = kAxis(i, 0) - gwidth * Cos(f)
-                    jAxis(i, 1) = kAxis(i, 1) + gwidth * Sin(f)
-                    tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f)
-                    tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f)
+                    jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
+                    jAxis(i, 1) = kAxis(i, 1) + lengthJ * Sin(f)
+                    tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f)
+                    tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f)
                 End If
 
                 If heightvar < 0 Then
-                    Angleeg = Atan(-heightvar / hkdens)
+                    Angleeg = Atan(-heightvar / lengthE)
                     'given angle knowns and triangle came up with other angles and lengths.
                     IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
-                    angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
+                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
                     kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                    theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4 + Angleeg
@@ -467,22 +465,22 @@ Partial Friend Class Bars
                     f = PI - StartAngle - ge + Angleeg
                     hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                     hAxis(i, 1) = 0 - heightvar
-                    gAxis(i, 0) = hkdens
+                    gAxis(i, 0) = lengthE
                     gAxis(i, 1) = 0
-                    eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                    eheight2(i, 1) = heightvar + hlength * Sin(Gangle) - heightvar
+                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eheight2(i, 1) = heightvar + lengthF * Sin(Gangle) - heightvar
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = Sin(StartAngle) * lengthH - heightvar
-                    jAxis(i, 0) = kAxis(i, 0) - gwidth * Cos(f)
-                    jAxis(i, 1) = kAxis(i, 1) + gwidth * Sin(f)
-                    tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f)
-                    tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f)
+                    jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
+                    jAxis(i, 1) = kAxis(i, 1) + lengthJ * Sin(f)
+                    tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f)
+                    tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f)
                 End If
 
                 PreviousAngle = StartAngle
                 StartAngle = StartAngle - intervals
                 b(i, 0) = tAxis(i, 1)
-                b(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * barheight / (StartAngle - PreviousAngle)
+                b(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
             Next i
         Else
             ' you can optionally ignore this cramped looking if/else sequence as they are essentially the same, just with a different value of
@@ -495,17 +493,17 @@ Partial Friend Class Bars
                         ' Angleeg has the opposite sign from the front branch, because here the H
                         ' pivot is the raised one (hAxis y = heightvar) and gAxis sits at y = 0.
                         IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
-                        If hlength + klength < IterationProblem1 Then
+                        If lengthF + lengthG < IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If klength - hlength > IterationProblem1 Then
+                        If lengthG - lengthF > IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
+                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
                         kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                        theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -519,34 +517,34 @@ Partial Friend Class Bars
 
                         hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                         hAxis(i, 1) = heightvar
-                        gAxis(i, 0) = hkdens
+                        gAxis(i, 0) = lengthE
                         gAxis(i, 1) = 0
-                        eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                        eheight2(i, 1) = hlength * Sin(Gangle)
+                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eheight2(i, 1) = lengthF * Sin(Gangle)
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
                         ' In rear mode the J point is offset by J+G in the direction opposite f,
                         ' and the tip is turned a further PI/2.
-                        jAxis(i, 0) = kAxis(i, 0) - (gwidth + klength) * Cos(f + PI)
-                        jAxis(i, 1) = kAxis(i, 1) + (gwidth + klength) * Sin(f + PI)
+                        jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
+                        jAxis(i, 1) = kAxis(i, 1) + (lengthJ + lengthG) * Sin(f + PI)
 
                         'finds last point on the yz plane.
-                        tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f + PI / 2)
-                        tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f + PI / 2)
+                        tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f + PI / 2)
+                        tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f + PI / 2)
                     End If
                     If heightvar = 0 Then
-                        IterationProblem1 = Sqrt(lengthH ^ 2 + hkdens ^ 2 - 2 * lengthH * hkdens * Cos(StartAngle))
-                        If hlength + klength < IterationProblem1 Then
+                        IterationProblem1 = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * lengthE * Cos(StartAngle))
+                        If lengthF + lengthG < IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If klength - hlength > IterationProblem1 Then
+                        If lengthG - lengthF > IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
-                        kneeangle = Acos((IterationProblem1 ^ 2 + hkdens ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * hkdens))
-                        theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
+                        kneeangle = Acos((IterationProblem1 ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * lengthE))
+                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -559,33 +557,33 @@ Partial Friend Class Bars
                         f = PI - StartAngle - ge 'this is correct
                         hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                         hAxis(i, 1) = heightvar
-                        gAxis(i, 0) = hkdens
+                        gAxis(i, 0) = lengthE
                         gAxis(i, 1) = 0
 
-                        eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                        eheight2(i, 1) = hlength * Sin(Gangle)
+                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eheight2(i, 1) = lengthF * Sin(Gangle)
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
-                        jAxis(i, 0) = kAxis(i, 0) - (gwidth + klength) * Cos(f + PI)
-                        jAxis(i, 1) = kAxis(i, 1) + (gwidth + klength) * Sin(f + PI)
-                        tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f + PI / 2)
-                        tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f + PI / 2)
+                        jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
+                        jAxis(i, 1) = kAxis(i, 1) + (lengthJ + lengthG) * Sin(f + PI)
+                        tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f + PI / 2)
+                        tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f + PI / 2)
                     End If
 
                     If heightvar < 0 Then
-                        Angleeg = Atan(-heightvar / hkdens)
+                        Angleeg = Atan(-heightvar / lengthE)
                         IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
-                        If hlength + klength < IterationProblem1 Then
+                        If lengthF + lengthG < IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If klength - hlength > IterationProblem1 Then
+                        If lengthG - lengthF > IterationProblem1 Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
+                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
                         kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                        theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -599,17 +597,17 @@ Partial Friend Class Bars
 
                         hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                         hAxis(i, 1) = 0
-                        gAxis(i, 0) = hkdens
+                        gAxis(i, 0) = lengthE
                         gAxis(i, 1) = 0 - heightvar
 
-                        eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                        eheight2(i, 1) = hlength * Sin(Gangle) - heightvar
+                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eheight2(i, 1) = lengthF * Sin(Gangle) - heightvar
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
-                        jAxis(i, 0) = kAxis(i, 0) - (gwidth + klength) * Cos(f + PI)
-                        jAxis(i, 1) = kAxis(i, 1) + (gwidth + klength) * Sin(f + PI)
-                        tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f + PI / 2)
-                        tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f + PI / 2)
+                        jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
+                        jAxis(i, 1) = kAxis(i, 1) + (lengthJ + lengthG) * Sin(f + PI)
+                        tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f + PI / 2)
+                        tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f + PI / 2)
                     End If
                     If j < 1 Then
                         If i = 1 OrElse tAxis(i, 1) > tAxis(i - 1, 1) Then
@@ -617,7 +615,7 @@ Partial Friend Class Bars
                             FinalAngle = StartAngle
                             MaxVal = i
                             b(i, 0) = tAxis(i, 1)
-                            b(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * barheight / (StartAngle - PreviousAngle)
+                            b(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
                         Else
                             j = 1
                             minat = 1
@@ -633,23 +631,23 @@ Partial Friend Class Bars
             StartAngle = StartAngle / 360 * 2 * PI
             intervals = (StartAngle - FinalAngle) / inter
             lengthH = CDbl(inH.Text)
-            hkdens = CDbl(inE.Text)
-            hlength = CDbl(inF.Text)
-            klength = CDbl(inG.Text)
-            gwidth = CDbl(inJ.Text)
-            aheight = CDbl(inK.Text)
-            astarty = CDbl(inL.Text)
-            barheight = CDbl(inBot.Text)
-            astarty = astarty / 360 * 2 * PI
-            astarty = PI - astarty
+            lengthE = CDbl(inE.Text)
+            lengthF = CDbl(inF.Text)
+            lengthG = CDbl(inG.Text)
+            lengthJ = CDbl(inJ.Text)
+            lengthK = CDbl(inK.Text)
+            angleL = CDbl(inL.Text)
+            weight = CDbl(inBot.Text)
+            angleL = angleL / 360 * 2 * PI
+            angleL = PI - angleL
             MaxVal = inter
             For i = 1 To MaxVal
                 If heightvar > 0 Then
                     'given angle knowns and triangle came up with other angles and lengths.
                     IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
-                    angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
+                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
                     kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                    theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4 + Angleeg
@@ -657,23 +655,23 @@ Partial Friend Class Bars
                     f = PI - StartAngle - ge + Angleeg
                     hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                     hAxis(i, 1) = heightvar
-                    gAxis(i, 0) = hkdens
+                    gAxis(i, 0) = lengthE
                     gAxis(i, 1) = 0
-                    eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                    eheight2(i, 1) = hlength * Sin(Gangle)
+                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eheight2(i, 1) = lengthF * Sin(Gangle)
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
-                    jAxis(i, 0) = kAxis(i, 0) - (gwidth + klength) * Cos(f + PI)
-                    jAxis(i, 1) = kAxis(i, 1) + (gwidth + klength) * Sin(f + PI)
-                    tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f + PI / 2)
-                    tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f + PI / 2)
+                    jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
+                    jAxis(i, 1) = kAxis(i, 1) + (lengthJ + lengthG) * Sin(f + PI)
+                    tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f + PI / 2)
+                    tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f + PI / 2)
                 End If
                 If heightvar = 0 Then
                     'given angle knowns and triangle came up with other angles and lengths.
-                    IterationProblem1 = Sqrt(lengthH ^ 2 + hkdens ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle))
-                    angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
-                    kneeangle = Acos((IterationProblem1 ^ 2 + hkdens ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * hkdens))
-                    theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                    IterationProblem1 = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle))
+                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
+                    kneeangle = Acos((IterationProblem1 ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * lengthE))
+                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4
@@ -681,26 +679,26 @@ Partial Friend Class Bars
                     f = PI - StartAngle - ge
                     hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                     hAxis(i, 1) = heightvar
-                    gAxis(i, 0) = hkdens
+                    gAxis(i, 0) = lengthE
                     gAxis(i, 1) = 0
 
-                    eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                    eheight2(i, 1) = hlength * Sin(Gangle)
+                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eheight2(i, 1) = lengthF * Sin(Gangle)
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
-                    jAxis(i, 0) = kAxis(i, 0) - (gwidth + klength) * Cos(f + PI)
-                    jAxis(i, 1) = kAxis(i, 1) + (gwidth + klength) * Sin(f + PI)
-                    tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f + PI / 2)
-                    tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f + PI / 2)
+                    jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
+                    jAxis(i, 1) = kAxis(i, 1) + (lengthJ + lengthG) * Sin(f + PI)
+                    tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f + PI / 2)
+                    tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f + PI / 2)
                 End If
 
                 If heightvar < 0 Then
-                    Angleeg = Atan(-heightvar / hkdens)
+                    Angleeg = Atan(-heightvar / lengthE)
                     'given angle knowns and triangle came up with other angles and lengths.
                     IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
-                    angle4 = Acos((IterationProblem1 ^ 2 + hlength ^ 2 - klength ^ 2) / (2 * IterationProblem1 * hlength))
+                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
                     kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                    theta3 = Acos((IterationProblem1 ^ 2 + klength ^ 2 - hlength ^ 2) / (2 * IterationProblem1 * klength))
+                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4 - Angleeg
@@ -709,24 +707,24 @@ Partial Friend Class Bars
 
                     hAxis(i, 0) = 0 'eh length 0 when laid against the axes.
                     hAxis(i, 1) = 0
-                    gAxis(i, 0) = hkdens
+                    gAxis(i, 0) = lengthE
                     gAxis(i, 1) = 0 - heightvar
 
-                    eheight2(i, 0) = gAxis(i, 0) - hlength * Cos(Gangle)
-                    eheight2(i, 1) = hlength * Sin(Gangle) - heightvar
+                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eheight2(i, 1) = lengthF * Sin(Gangle) - heightvar
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
-                    jAxis(i, 0) = kAxis(i, 0) - (gwidth + klength) * Cos(f + PI)
-                    jAxis(i, 1) = kAxis(i, 1) + (gwidth + klength) * Sin(f + PI)
-                    tAxis(i, 0) = jAxis(i, 0) - aheight * Cos(astarty - f + PI / 2)
-                    tAxis(i, 1) = jAxis(i, 1) - aheight * Sin(astarty - f + PI / 2)
+                    jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
+                    jAxis(i, 1) = kAxis(i, 1) + (lengthJ + lengthG) * Sin(f + PI)
+                    tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f + PI / 2)
+                    tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f + PI / 2)
                 End If
                 PreviousAngle = StartAngle
                 StartAngle = StartAngle - intervals
                 b(i, 0) = tAxis(i, 1)
                 ' In rear mode the angle step is negative. The sign is flipped so that rising
                 ' height still plots as positive torque.
-                b(i, 1) = -((tAxis(i, 1) - tAxis(i - 1, 1)) * barheight) / (StartAngle - PreviousAngle)
+                b(i, 1) = -((tAxis(i, 1) - tAxis(i - 1, 1)) * weight) / (StartAngle - PreviousAngle)
             Next i
         End If
 
