@@ -137,11 +137,11 @@ Partial Friend Class Bars
 
         Dim StartAngle, endangle, FinalAngle As Double
         ' Holds the final angle in degrees for display, not a torque.
-        Dim torqsum As Short
+        Dim finalDegrees As Short
         Dim PreviousAngle, ge, Geg, theta3 As Double
-        ' j stays 0 while the height is still rising and is set to 1 at the first step that does
-        ' not rise.
-        Dim j As Short = 0
+        ' pastPeak stays 0 while the height is still rising and is set to 1 at the first step that
+        ' does not rise.
+        Dim pastPeak As Short = 0
         'this section calculates all the angles and distances using the law of cosines and other stuff.
 
         'calculates the torque necessary at the start angle.  The part at the and converts from degrees yo radians.
@@ -157,7 +157,7 @@ Partial Friend Class Bars
         lengthG = inG.Text
         Dim heightvar As Double
         Dim i As Object
-        Dim IterationProblem1 As Double
+        Dim diagonal As Double
         Dim MaxVal As Short
         Dim lengthJ As Double = inJ.Text
         Dim lengthK As Double = inK.Text
@@ -169,12 +169,12 @@ Partial Friend Class Bars
         ' The step count is rounded into a Short, so it must lie between 8 and 32767. "400" gives
         ' 400 steps.
         Dim inter As Short = CDbl(iterations.Text)
-        Dim eheight2(,) As Double
+        Dim eAxis(,) As Double
         Dim PI As Double
         Dim FourbarMotion(,) As Object
         Dim kAxis(,), jAxis(,) As Double
         Dim tAxis(,), aAxis(,) As Double
-        Dim b(,) As Object
+        Dim heightTorque(,) As Object
         Dim f As Double
         PI = 3.14159265
         ' Degrees to radians: 38 / 360 * 2 * PI, about 0.6632.
@@ -185,7 +185,7 @@ Partial Friend Class Bars
         angleL = PI - angleL 'Angle from robot call to link
         PreviousAngle = StartAngle
         'this next set of redoms isn't needed once all the little kinks are worked out.
-        ReDim b(inter, 1)
+        ReDim heightTorque(inter, 1)
         ReDim FourbarMotion(inter, 6)
         ReDim hAxis(inter, 2)
         ReDim gAxis(inter, 2)
@@ -193,7 +193,7 @@ Partial Friend Class Bars
         ReDim aAxis(inter, 2)
         ReDim jAxis(inter, 2)
         ReDim tAxis(inter, 2)
-        ReDim eheight2(inter, 2)
+        ReDim eAxis(inter, 2)
         heightvar = inHeightVar.Text
         If heightvar > 0 Then
             'special cases where length g is oriented to the sky allow it to move greater angles.
@@ -207,7 +207,7 @@ Partial Friend Class Bars
             ' each loop from -heightvar.
             BaseLength = lengthE
         End If
-        Dim minheight As Double = 0
+        Dim swungTooFar As Double = 0
         Dim minat As Double = 0
         'This is the major step.  This section of the code actually chooses an angle between the start and end angles, calculates the 
         'positions of pivot points J, K, G, H, and rear wheel vertically, and stores the data in the arrays.
@@ -223,30 +223,30 @@ Partial Friend Class Bars
             'If loop(i) height is > (i-1) height, then the bar is still rising.  Once it stops rising, the highest point
             'has been found and the loop stops calculating.
             For i = 1 To inter
-                ' Once minheight is set to 1, the remaining iterations still run but do nothing.
-                If minheight = 0 Then
+                ' Once swungTooFar is set to 1, the remaining iterations still run but do nothing.
+                If swungTooFar = 0 Then
                     If heightvar > 0 Then
                         'these kinds of loops just take all the necessary information and stick it into arrays, so that it can be used later.
                         'In the end, the groups of statements state certain handy (if complex) formulas and then stick
                         'groups of these calculations into arrays to allow the screen to be drawn later.
-                        IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
+                        diagonal = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
                         ' The diagonal must fit between the bars joined at the far end. It must be
                         ' no longer than F+G (here 5) and no shorter than G-F (here 3), or the
                         ' Acos arguments below fall outside -1..1 and Math.Acos returns NaN.
-                        If lengthF + lengthG < IterationProblem1 Then
+                        If lengthF + lengthG < diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If lengthG - lengthF > IterationProblem1 Then
+                        If lengthG - lengthF > diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
                         ' In the triangle of diagonal, F and G, angle4 lies between the diagonal
                         ' and F and theta3 between the diagonal and G. Kneeangle lies between the
                         ' diagonal and the base line, opposite bar H.
-                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                        kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                        angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                        kneeangle = Acos((diagonal ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * diagonal * BaseLength))
+                        theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -263,8 +263,8 @@ Partial Friend Class Bars
                         gAxis(i, 0) = lengthE
                         gAxis(i, 1) = heightvar
 
-                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                        eheight2(i, 1) = heightvar + lengthF * Sin(Gangle)
+                        eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eAxis(i, 1) = heightvar + lengthF * Sin(Gangle)
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = Sin(StartAngle) * lengthH
                         jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
@@ -276,18 +276,18 @@ Partial Friend Class Bars
 
                     If heightvar = 0 Then
                         'this section is the same, but the length eg stays horizontal, instead of tangent to the circle of radius f.
-                        IterationProblem1 = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * lengthE * Cos(StartAngle))
-                        If lengthF + lengthG < IterationProblem1 Then
+                        diagonal = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * lengthE * Cos(StartAngle))
+                        If lengthF + lengthG < diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If lengthG - lengthF > IterationProblem1 Then
+                        If lengthG - lengthF > diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                        kneeangle = Acos((IterationProblem1 ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * lengthE))
-                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                        angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                        kneeangle = Acos((diagonal ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * diagonal * lengthE))
+                        theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -304,8 +304,8 @@ Partial Friend Class Bars
                         gAxis(i, 0) = lengthE
                         gAxis(i, 1) = heightvar
 
-                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                        eheight2(i, 1) = heightvar + lengthF * Sin(Gangle)
+                        eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eAxis(i, 1) = heightvar + lengthF * Sin(Gangle)
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = Sin(StartAngle) * lengthH
                         jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
@@ -318,18 +318,18 @@ Partial Friend Class Bars
                     ' pivot stays on y = 0, and K is lifted by the same amount.
                     If heightvar < 0 Then
                         Angleeg = Atan(-heightvar / lengthE)
-                        IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
-                        If lengthF + lengthG < IterationProblem1 Then
+                        diagonal = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
+                        If lengthF + lengthG < diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If lengthG - lengthF > IterationProblem1 Then
+                        If lengthG - lengthF > diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                        kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                        angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                        kneeangle = Acos((diagonal ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * diagonal * BaseLength))
+                        theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -347,8 +347,8 @@ Partial Friend Class Bars
                         gAxis(i, 0) = lengthE
                         gAxis(i, 1) = 0
 
-                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                        eheight2(i, 1) = heightvar + lengthF * Sin(Gangle) - heightvar
+                        eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eAxis(i, 1) = heightvar + lengthF * Sin(Gangle) - heightvar
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = Sin(StartAngle) * lengthH - heightvar
                         jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
@@ -359,28 +359,28 @@ Partial Friend Class Bars
                         tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f)
                     End If
                     'From the first step on, and as long as the bar keeps rising, the highest point, its angle, and the torque are recorded.
-                    If j < 1 Then
+                    If pastPeak < 1 Then
                         If i = 1 OrElse tAxis(i, 1) > tAxis(i - 1, 1) Then
                             MaxHeight = tAxis(i, 1)
                             FinalAngle = StartAngle
                             MaxVal = i
-                            b(i, 0) = tAxis(i, 1)
+                            heightTorque(i, 0) = tAxis(i, 1)
                             ' Torque equals the height change per radian times the Weight box. For
                             ' example, a rise of 0.01 over a 0.003578 rad step with Weight 30
                             ' gives 0.01 * 30 / 0.003578, about 83.8.
-                            b(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
+                            heightTorque(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
                         Else
-                            j = 1
+                            pastPeak = 1
                             minat = 1
                         End If
                     End If
                     'once the bar swings too far, nothing more is calculated in this loop.
-                    If Heg > 2.9 Then minheight = 1
+                    If Heg > 2.9 Then swungTooFar = 1
                     PreviousAngle = StartAngle
                     StartAngle = StartAngle + intervals
                 End If
             Next i
-            j = 0
+            pastPeak = 0
             'this section basically resets some of the original data, updates the distance between angle locations, and then
             'runs the main loop calculations again, to find the second set of information for the final angle.
             StartAngle = CDbl(inA.Text)
@@ -402,10 +402,10 @@ Partial Friend Class Bars
             For i = 1 To MaxVal
                 If heightvar > 0 Then
                     'given angle knowns and triangle came up with other angles and lengths.
-                    IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
-                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                    kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                    diagonal = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
+                    angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                    kneeangle = Acos((diagonal ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * diagonal * BaseLength))
+                    theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4 - Angleeg
@@ -415,8 +415,8 @@ Partial Friend Class Bars
                     hAxis(i, 1) = 0
                     gAxis(i, 0) = lengthE
                     gAxis(i, 1) = heightvar
-                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                    eheight2(i, 1) = heightvar + lengthF * Sin(Gangle)
+                    eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eAxis(i, 1) = heightvar + lengthF * Sin(Gangle)
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = Sin(StartAngle) * lengthH
                     jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
@@ -427,10 +427,10 @@ Partial Friend Class Bars
 
                 If heightvar = 0 Then
                     'given angle knowns and triangle came up with other angles and lengths.
-                    IterationProblem1 = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * lengthE * Cos(StartAngle))
-                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                    kneeangle = Acos((IterationProblem1 ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * lengthE))
-                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                    diagonal = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * lengthE * Cos(StartAngle))
+                    angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                    kneeangle = Acos((diagonal ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * diagonal * lengthE))
+                    theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4
@@ -441,8 +441,8 @@ Partial Friend Class Bars
                     gAxis(i, 0) = lengthE
                     gAxis(i, 1) = heightvar
 
-                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                    eheight2(i, 1) = heightvar + lengthF * Sin(Gangle)
+                    eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eAxis(i, 1) = heightvar + lengthF * Sin(Gangle)
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = Sin(StartAngle) * lengthH
                     jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
@@ -454,10 +454,10 @@ Partial Friend Class Bars
                 If heightvar < 0 Then
                     Angleeg = Atan(-heightvar / lengthE)
                     'given angle knowns and triangle came up with other angles and lengths.
-                    IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
-                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                    kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                    diagonal = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
+                    angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                    kneeangle = Acos((diagonal ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * diagonal * BaseLength))
+                    theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4 + Angleeg
@@ -467,8 +467,8 @@ Partial Friend Class Bars
                     hAxis(i, 1) = 0 - heightvar
                     gAxis(i, 0) = lengthE
                     gAxis(i, 1) = 0
-                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                    eheight2(i, 1) = heightvar + lengthF * Sin(Gangle) - heightvar
+                    eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eAxis(i, 1) = heightvar + lengthF * Sin(Gangle) - heightvar
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = Sin(StartAngle) * lengthH - heightvar
                     jAxis(i, 0) = kAxis(i, 0) - lengthJ * Cos(f)
@@ -479,8 +479,8 @@ Partial Friend Class Bars
 
                 PreviousAngle = StartAngle
                 StartAngle = StartAngle - intervals
-                b(i, 0) = tAxis(i, 1)
-                b(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
+                heightTorque(i, 0) = tAxis(i, 1)
+                heightTorque(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
             Next i
         Else
             ' you can optionally ignore this cramped looking if/else sequence as they are essentially the same, just with a different value of
@@ -488,22 +488,22 @@ Partial Friend Class Bars
             endangle = 0
             intervals = (StartAngle - endangle) / inter
             For i = 1 To inter
-                If minheight = 0 Then
+                If swungTooFar = 0 Then
                     If heightvar > 0 Then
                         ' Angleeg has the opposite sign from the front branch, because here the H
                         ' pivot is the raised one (hAxis y = heightvar) and gAxis sits at y = 0.
-                        IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
-                        If lengthF + lengthG < IterationProblem1 Then
+                        diagonal = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
+                        If lengthF + lengthG < diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If lengthG - lengthF > IterationProblem1 Then
+                        If lengthG - lengthF > diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                        kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                        angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                        kneeangle = Acos((diagonal ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * diagonal * BaseLength))
+                        theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -519,8 +519,8 @@ Partial Friend Class Bars
                         hAxis(i, 1) = heightvar
                         gAxis(i, 0) = lengthE
                         gAxis(i, 1) = 0
-                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                        eheight2(i, 1) = lengthF * Sin(Gangle)
+                        eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eAxis(i, 1) = lengthF * Sin(Gangle)
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
                         ' In rear mode the J point is offset by J+G in the direction opposite f,
@@ -533,18 +533,18 @@ Partial Friend Class Bars
                         tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f + PI / 2)
                     End If
                     If heightvar = 0 Then
-                        IterationProblem1 = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * lengthE * Cos(StartAngle))
-                        If lengthF + lengthG < IterationProblem1 Then
+                        diagonal = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * lengthE * Cos(StartAngle))
+                        If lengthF + lengthG < diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If lengthG - lengthF > IterationProblem1 Then
+                        If lengthG - lengthF > diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                        kneeangle = Acos((IterationProblem1 ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * lengthE))
-                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                        angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                        kneeangle = Acos((diagonal ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * diagonal * lengthE))
+                        theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -560,8 +560,8 @@ Partial Friend Class Bars
                         gAxis(i, 0) = lengthE
                         gAxis(i, 1) = 0
 
-                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                        eheight2(i, 1) = lengthF * Sin(Gangle)
+                        eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eAxis(i, 1) = lengthF * Sin(Gangle)
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
                         jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
@@ -572,18 +572,18 @@ Partial Friend Class Bars
 
                     If heightvar < 0 Then
                         Angleeg = Atan(-heightvar / lengthE)
-                        IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
-                        If lengthF + lengthG < IterationProblem1 Then
+                        diagonal = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
+                        If lengthF + lengthG < diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " F+G too short", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        If lengthG - lengthF > IterationProblem1 Then
+                        If lengthG - lengthF > diagonal Then
                             MsgBox("Invalid Bar Position, please adjust bar lengths and/or angle A, ->" & " G-F too Long", MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
-                        angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                        kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                        theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                        angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                        kneeangle = Acos((diagonal ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * diagonal * BaseLength))
+                        theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                         If angle4 = 100 Then Exit Sub
                         If kneeangle = 100 Then Exit Sub
                         If angle4 = 100 Then Exit Sub
@@ -600,8 +600,8 @@ Partial Friend Class Bars
                         gAxis(i, 0) = lengthE
                         gAxis(i, 1) = 0 - heightvar
 
-                        eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                        eheight2(i, 1) = lengthF * Sin(Gangle) - heightvar
+                        eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                        eAxis(i, 1) = lengthF * Sin(Gangle) - heightvar
                         kAxis(i, 0) = Cos(StartAngle) * lengthH
                         kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
                         jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
@@ -609,24 +609,24 @@ Partial Friend Class Bars
                         tAxis(i, 0) = jAxis(i, 0) - lengthK * Cos(angleL - f + PI / 2)
                         tAxis(i, 1) = jAxis(i, 1) - lengthK * Sin(angleL - f + PI / 2)
                     End If
-                    If j < 1 Then
+                    If pastPeak < 1 Then
                         If i = 1 OrElse tAxis(i, 1) > tAxis(i - 1, 1) Then
                             MaxHeight = tAxis(i, 1)
                             FinalAngle = StartAngle
                             MaxVal = i
-                            b(i, 0) = tAxis(i, 1)
-                            b(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
+                            heightTorque(i, 0) = tAxis(i, 1)
+                            heightTorque(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
                         Else
-                            j = 1
+                            pastPeak = 1
                             minat = 1
                         End If
                     End If
-                    If Heg > 2.9 Then minheight = 1
+                    If Heg > 2.9 Then swungTooFar = 1
                     PreviousAngle = StartAngle
                     StartAngle = StartAngle - intervals
                 End If
             Next i
-            j = 0
+            pastPeak = 0
             StartAngle = CDbl(inA.Text)
             StartAngle = StartAngle / 360 * 2 * PI
             intervals = (StartAngle - FinalAngle) / inter
@@ -644,10 +644,10 @@ Partial Friend Class Bars
             For i = 1 To MaxVal
                 If heightvar > 0 Then
                     'given angle knowns and triangle came up with other angles and lengths.
-                    IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
-                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                    kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                    diagonal = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle + Angleeg))
+                    angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                    kneeangle = Acos((diagonal ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * diagonal * BaseLength))
+                    theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4 + Angleeg
@@ -657,8 +657,8 @@ Partial Friend Class Bars
                     hAxis(i, 1) = heightvar
                     gAxis(i, 0) = lengthE
                     gAxis(i, 1) = 0
-                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                    eheight2(i, 1) = lengthF * Sin(Gangle)
+                    eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eAxis(i, 1) = lengthF * Sin(Gangle)
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
                     jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
@@ -668,10 +668,10 @@ Partial Friend Class Bars
                 End If
                 If heightvar = 0 Then
                     'given angle knowns and triangle came up with other angles and lengths.
-                    IterationProblem1 = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle))
-                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                    kneeangle = Acos((IterationProblem1 ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * lengthE))
-                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                    diagonal = Sqrt(lengthH ^ 2 + lengthE ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle))
+                    angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                    kneeangle = Acos((diagonal ^ 2 + lengthE ^ 2 - lengthH ^ 2) / (2 * diagonal * lengthE))
+                    theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4
@@ -682,8 +682,8 @@ Partial Friend Class Bars
                     gAxis(i, 0) = lengthE
                     gAxis(i, 1) = 0
 
-                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                    eheight2(i, 1) = lengthF * Sin(Gangle)
+                    eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eAxis(i, 1) = lengthF * Sin(Gangle)
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
                     jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
@@ -695,10 +695,10 @@ Partial Friend Class Bars
                 If heightvar < 0 Then
                     Angleeg = Atan(-heightvar / lengthE)
                     'given angle knowns and triangle came up with other angles and lengths.
-                    IterationProblem1 = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
-                    angle4 = Acos((IterationProblem1 ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * IterationProblem1 * lengthF))
-                    kneeangle = Acos((IterationProblem1 ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * IterationProblem1 * BaseLength))
-                    theta3 = Acos((IterationProblem1 ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * IterationProblem1 * lengthG))
+                    diagonal = Sqrt(lengthH ^ 2 + BaseLength ^ 2 - 2 * lengthH * BaseLength * Cos(StartAngle - Angleeg))
+                    angle4 = Acos((diagonal ^ 2 + lengthF ^ 2 - lengthG ^ 2) / (2 * diagonal * lengthF))
+                    kneeangle = Acos((diagonal ^ 2 + BaseLength ^ 2 - lengthH ^ 2) / (2 * diagonal * BaseLength))
+                    theta3 = Acos((diagonal ^ 2 + lengthG ^ 2 - lengthF ^ 2) / (2 * diagonal * lengthG))
                     Geg = PI - StartAngle - kneeangle
                     Heg = PI - theta3 - angle4
                     Gangle = kneeangle + angle4 - Angleeg
@@ -710,8 +710,8 @@ Partial Friend Class Bars
                     gAxis(i, 0) = lengthE
                     gAxis(i, 1) = 0 - heightvar
 
-                    eheight2(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
-                    eheight2(i, 1) = lengthF * Sin(Gangle) - heightvar
+                    eAxis(i, 0) = gAxis(i, 0) - lengthF * Cos(Gangle)
+                    eAxis(i, 1) = lengthF * Sin(Gangle) - heightvar
                     kAxis(i, 0) = Cos(StartAngle) * lengthH
                     kAxis(i, 1) = hAxis(i, 1) + Sin(StartAngle) * lengthH
                     jAxis(i, 0) = kAxis(i, 0) - (lengthJ + lengthG) * Cos(f + PI)
@@ -721,10 +721,10 @@ Partial Friend Class Bars
                 End If
                 PreviousAngle = StartAngle
                 StartAngle = StartAngle - intervals
-                b(i, 0) = tAxis(i, 1)
+                heightTorque(i, 0) = tAxis(i, 1)
                 ' In rear mode the angle step is negative. The sign is flipped so that rising
                 ' height still plots as positive torque.
-                b(i, 1) = -((tAxis(i, 1) - tAxis(i - 1, 1)) * weight) / (StartAngle - PreviousAngle)
+                heightTorque(i, 1) = -((tAxis(i, 1) - tAxis(i - 1, 1)) * weight) / (StartAngle - PreviousAngle)
             Next i
         End If
 
@@ -734,8 +734,8 @@ Partial Friend Class Bars
         FourbarMotion(1, 1) = hAxis(1, 1)
         FourbarMotion(2, 0) = gAxis(1, 0)
         FourbarMotion(2, 1) = gAxis(1, 1)
-        FourbarMotion(3, 0) = eheight2(1, 0)
-        FourbarMotion(3, 1) = eheight2(1, 1)
+        FourbarMotion(3, 0) = eAxis(1, 0)
+        FourbarMotion(3, 1) = eAxis(1, 1)
         FourbarMotion(4, 0) = kAxis(1, 0)
         FourbarMotion(4, 1) = kAxis(1, 1)
         FourbarMotion(5, 0) = hAxis(1, 0)
@@ -750,8 +750,8 @@ Partial Friend Class Bars
         FourbarMotion(1, 3) = hAxis(MaxVal, 1)
         FourbarMotion(2, 2) = gAxis(MaxVal, 0)
         FourbarMotion(2, 3) = gAxis(MaxVal, 1)
-        FourbarMotion(3, 2) = eheight2(MaxVal, 0)
-        FourbarMotion(3, 3) = eheight2(MaxVal, 1)
+        FourbarMotion(3, 2) = eAxis(MaxVal, 0)
+        FourbarMotion(3, 3) = eAxis(MaxVal, 1)
         FourbarMotion(4, 2) = kAxis(MaxVal, 0)
         FourbarMotion(4, 3) = kAxis(MaxVal, 1)
         FourbarMotion(5, 2) = hAxis(MaxVal, 0)
@@ -770,21 +770,21 @@ Partial Friend Class Bars
         ' The start label shows angle A exactly as typed, in degrees.
         lblmin.Text = CStr(OriginalStartAngle)
 
-        ' Despite its name, torqsum holds the final angle in whole degrees. CShort rounds to
-        ' nearest, so 1.5 rad, which is 85.94 degrees, shows as 86.
-        torqsum = CShort(FinalAngle / (2 * PI) * 360)
+        ' The final angle in whole degrees. CShort rounds to nearest, so 1.5 rad, which is 85.94
+        ' degrees, shows as 86.
+        finalDegrees = CShort(FinalAngle / (2 * PI) * 360)
         'I just need to figure out how to convert angle to degrees.
-        lblmax.Text = CStr(torqsum)
+        lblmax.Text = CStr(finalDegrees)
 
         'using torque as the second y-coordinate is problematic.  Height had to be on a different scale than torque so
         'the screen showed the whole movement.
-        b(0, 0) = "Height"
-        b(0, 1) = "Torque"
+        heightTorque(0, 0) = "Height"
+        heightTorque(0, 1) = "Torque"
         ' Row 1's torque is not usable: it is measured against row 0 of tAxis, which no loop fills
         ' and so stays 0, and in the first pass its angle step is zero because PreviousAngle still
         ' equals StartAngle. Row 2's value is copied over it so the torque chart starts on a real
         ' number.
-        b(1, 1) = b(2, 1)
+        heightTorque(1, 1) = heightTorque(2, 1)
 
         FourbarMotion(0, 0) = "Original"
         FourbarMotion(0, 2) = "Final"
@@ -804,7 +804,7 @@ Partial Friend Class Bars
             'This number must correspond to the number of intervals.  If more time is needed for the program to run, this should
             'Probably be turned down.  If speed is all that matters (not accuracy), this should be lowered significantly.
             .ColumnCount = MaxVal
-            .ChartData = VB6.CopyArray(b)
+            .ChartData = VB6.CopyArray(heightTorque)
         End With
 
     End Sub
