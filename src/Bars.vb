@@ -164,7 +164,6 @@ Partial Friend Class Bars
         Dim angleL As Double = inL.Text
         weight = inBot.Text
         Dim Angleeg As Double
-        Dim MaxHeight As Object
         Dim hAxis(,), gAxis(,) As Double
         ' The step count is rounded into a Short, so it must lie between 8 and 32767. "400" gives
         ' 400 steps.
@@ -208,7 +207,6 @@ Partial Friend Class Bars
             BaseLength = lengthE
         End If
         Dim swungTooFar As Double = 0
-        Dim minat As Double = 0
         'This is the major step.  This section of the code actually chooses an angle between the start and end angles, calculates the 
         'positions of pivot points J, K, G, H, and rear wheel vertically, and stores the data in the arrays.
         'These statements figure out on the interval when to calculate the locations.  based on the fact that they have to stay between
@@ -361,7 +359,6 @@ Partial Friend Class Bars
                     'From the first step on, and as long as the bar keeps rising, the highest point, its angle, and the torque are recorded.
                     If pastPeak < 1 Then
                         If i = 1 OrElse tAxis(i, 1) > tAxis(i - 1, 1) Then
-                            MaxHeight = tAxis(i, 1)
                             FinalAngle = StartAngle
                             MaxVal = i
                             heightTorque(i, 0) = tAxis(i, 1)
@@ -371,7 +368,6 @@ Partial Friend Class Bars
                             heightTorque(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
                         Else
                             pastPeak = 1
-                            minat = 1
                         End If
                     End If
                     'once the bar swings too far, nothing more is calculated in this loop.
@@ -611,14 +607,12 @@ Partial Friend Class Bars
                     End If
                     If pastPeak < 1 Then
                         If i = 1 OrElse tAxis(i, 1) > tAxis(i - 1, 1) Then
-                            MaxHeight = tAxis(i, 1)
                             FinalAngle = StartAngle
                             MaxVal = i
                             heightTorque(i, 0) = tAxis(i, 1)
                             heightTorque(i, 1) = (tAxis(i, 1) - tAxis(i - 1, 1)) * weight / (StartAngle - PreviousAngle)
                         Else
                             pastPeak = 1
-                            minat = 1
                         End If
                     End If
                     If Heg > 2.9 Then swungTooFar = 1
